@@ -582,7 +582,7 @@ Public Class Form1
         RichTextBox1.SelectedText = "d3 = " & d3 & vbNewLine
         RichTextBox1.SelectedText = "d4 = " & d4 & vbNewLine
 
-        str2E = str2D & rf_help_html & vbNewLine
+        str2E = str2D & rf_help_html
         RichTextBox1.SelectedText = "str2E = " & str2E & rf_help_html & vbNewLine
 
         Form3.Show()

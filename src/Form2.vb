@@ -1,0 +1,9 @@
+'バージョン情報
+Public Class Form2
+
+    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Label1.Text = My.Application.Info.Title
+        Label2.Text = "Version " & My.Application.Info.Version.ToString()
+    End Sub
+
+End Class
