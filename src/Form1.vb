@@ -78,7 +78,7 @@ Public Class Form1
                 ' and not an argument.
                 strA = ofd.FileNames(i) 'フルパス込みのファイル名
                 cpymotoPth(i) = ofd.FileNames(i) 'ログ出力用元ファイルパスを保存
-                ' This sets i2 (last dot), i3 (length) and i4 (last backslash). For "C:\a\b.txt"
+                ' This sets i2 (last dot), i3 (length) and i4 (last separator). For "C:\a\b.txt"
                 ' that gives i2=7, i3=10, i4=5 and strB=".txt". With no dot in the name, i2 is 0
                 ' and strB is the whole path.
                 kanma_serch(i2, i3, strB, i4) '引数での関数へのデータ引き渡しの場合は必要
@@ -220,7 +220,7 @@ Public Class Form1
         i3 = Len(ofd.FileNames(i))
         strB = Strings.Right(strA, i3 - i2 + 1)
 
-        i4 = InStrRev(strA, "\")
+        i4 = InStrRev(strA, Path.DirectorySeparatorChar)
 
         Return ret
 
@@ -256,7 +256,7 @@ Public Class Form1
         i3 = Len(files(i))
         strB = Strings.Right(strA, i3 - i2 + 1)
 
-        i4 = InStrRev(strA, "\")
+        i4 = InStrRev(strA, Path.DirectorySeparatorChar)
 
         Return ret
 
@@ -264,6 +264,8 @@ Public Class Form1
     End Function
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+
+        cpysaki = "" 'フォルダパスリセット
 
         Dim fbd As New FolderBrowserDialog
 
@@ -288,8 +290,7 @@ Public Class Form1
         'Dispose を忘れずに。
         fbd.Dispose()
 
-        ' A cancelled dialog leaves cpysaki as it was, so this stops only when no folder has been
-        ' chosen yet.
+        ' cpysaki is cleared before the dialog, so a cancelled dialog copies nothing.
         If String.IsNullOrEmpty(cpysaki) Then
             Exit Sub
         End If
@@ -445,7 +446,7 @@ Public Class Form1
             Dim i33 = Len(cpymotoPth(j4)) '検索ワードを抜いた残りの長さを算出
             Dim strBB = Strings.Right(cpymotoPth(j4), i33 - i22 + 1) '残った文字列を取得
 
-            Dim i44 = InStrRev(cpymotoPth(j4), "\")
+            Dim i44 = InStrRev(cpymotoPth(j4), Path.DirectorySeparatorChar)
 
             Dim strCC = Strings.Right(cpymotoPth(j4), i33 - i44) '最後から指定した文字数分の文字列を抽出
             ' This keeps the folder with its trailing backslash, so "C:\a\b.txt" gives "C:\a\".
@@ -599,7 +600,7 @@ Public Class Form1
         str2B = Strings.Right(str2A, d3 - d2 + 1)
 
         ' For "C:\x\y.exe", d4=5, str2C="y.exe" and str2D="C:\x\".
-        d4 = InStrRev(str2A, "\")
+        d4 = InStrRev(str2A, Path.DirectorySeparatorChar)
         str2C = Strings.Right(str2A, d3 - d4)
         str2D = Strings.Left(str2A, d4)
 
