@@ -199,10 +199,28 @@ Public Class Form1
     End Sub
 
     Private Sub ListBox1_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ListBox1.DragEnter
-
+        ' Only file drops are accepted.
+        If e.Data.GetDataPresent(DataFormats.FileDrop) Then
+            e.Effect = DragDropEffects.Copy
+        End If
     End Sub
 
     Private Sub ListBox1_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ListBox1.DragDrop
+        ' Dropped files are taken as Button1 takes picked ones, with kanma_serch2 reading files().
+        files = e.Data.GetData(DataFormats.FileDrop)
+
+        For i = 0 To files.Length - 1
+            strA = files(i) 'フルパス込みのファイル名
+            cpymotoPth(i) = files(i) 'ログ出力用元ファイルパスを保存
+            kanma_serch2(i2, i3, strB, i4)
+            arr1(i) = strB  '拡張子「.〇〇」の格納
+            file_name(strC)
+            arr2(i) = strD
+            ListBox1.Items.Add(strC)
+        Next
+
+        Button1.Enabled = False
+        Button2.Enabled = True
     End Sub
 
 

@@ -135,6 +135,20 @@ Public Class RenameTests
     End Sub
 
     <Fact>
+    Sub DroppedFilesAreListedAndPreviewed()
+        Ui.Run(Sub()
+                   Dim f As New Form1()
+                   f.Show()
+                   Dim e = Ui.Drop(f.ListBox1, New DataObject(DataFormats.FileDrop, {b, c}))
+                   Assert.Equal(DragDropEffects.Copy, e.Effect)
+                   Assert.Equal({"b.txt", "c.jpg"}, Items(f.ListBox1))
+                   f.TextBox1.Text = "photo"
+                   f.Button2.PerformClick()
+                   Assert.Equal({"photo1.txt", "photo2.jpg"}, Items(f.ListBox2))
+               End Sub)
+    End Sub
+
+    <Fact>
     Sub LogWritesEachRowWithItsResultInShiftJis()
         File.WriteAllText(Path.Combine(desk, "写真2.jpg"), "old")
         Ui.Run(Sub()
