@@ -71,7 +71,8 @@ Public Class Form1
         If ofd.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
             ' The field i is the loop variable, so after the loop it equals the number of selected
-            ' files. Button4 and both log handlers use it as the row count.
+            ' files. Button4 and both log handlers count their rows from ListBox2 instead, which
+            ' Clear empties.
             For i = 0 To ofd.SafeFileNames.Length - 1 'SelectedName Properties
 
                 ' strA must be set before kanma_serch, because kanma_serch and file_name read strA
@@ -79,8 +80,8 @@ Public Class Form1
                 strA = ofd.FileNames(i) 'フルパス込みのファイル名
                 cpymotoPth(i) = ofd.FileNames(i) 'ログ出力用元ファイルパスを保存
                 ' This sets i2 (last dot), i3 (length) and i4 (last separator). For "C:\a\b.txt"
-                ' that gives i2=7, i3=10, i4=5 and strB=".txt". With no dot in the name, i2 is 0
-                ' and strB is the whole path.
+                ' that gives i2=7, i3=10, i4=5 and strB=".txt". With no dot in the name, i2 is set
+                ' past the end, so strB is empty and strD is the whole name.
                 kanma_serch(i2, i3, strB, i4) '引数での関数へのデータ引き渡しの場合は必要
                 arr1(i) = strB  '拡張子「.〇〇」の格納
 
@@ -199,8 +200,8 @@ Public Class Form1
     End Sub
 
     Private Sub ListBox1_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ListBox1.DragEnter
-        ' Only file drops are accepted.
-        If e.Data.GetDataPresent(DataFormats.FileDrop) Then
+        ' Only file drops are accepted, and only while FileOpen is, so one batch fills the arrays.
+        If e.Data.GetDataPresent(DataFormats.FileDrop) AndAlso Button1.Enabled Then
             e.Effect = DragDropEffects.Copy
         End If
     End Sub
@@ -236,6 +237,7 @@ Public Class Form1
         ' This reads the same path as strA, but only while the field i still holds the index set
         ' in Button1.
         i3 = Len(ofd.FileNames(i))
+        If i2 < InStrRev(strA, Path.DirectorySeparatorChar) Then i2 = i3 + 1 '拡張子無し
         strB = Strings.Right(strA, i3 - i2 + 1)
 
         i4 = InStrRev(strA, Path.DirectorySeparatorChar)
@@ -272,6 +274,7 @@ Public Class Form1
 
         i2 = InStrRev(strA, ".")
         i3 = Len(files(i))
+        If i2 < InStrRev(strA, Path.DirectorySeparatorChar) Then i2 = i3 + 1 '拡張子無し
         strB = Strings.Right(strA, i3 - i2 + 1)
 
         i4 = InStrRev(strA, Path.DirectorySeparatorChar)
@@ -319,7 +322,7 @@ Public Class Form1
         RichTextBox1.SelectedText = cpysaki & vbNewLine
 
         '作成
-        For j = 0 To i - 1
+        For j = 0 To ListBox2.Items.Count - 1
             RichTextBox1.SelectedText = j & "= " & cpysaki & "\" & ListBox2.Items(j) & vbNewLine
 
             RichTextBox1.SelectedText = "cpymotoPth" & j & "= " & cpymotoPth(j) & vbNewLine
@@ -472,7 +475,7 @@ Public Class Form1
         Next
 
 
-        For j = 0 To i - 1
+        For j = 0 To ListBox2.Items.Count - 1
             ' The columns are source folder, source name, target folder, new name, and OK/NG.
             sw.Write(strA3(j) + "," & ListBox1.Items(j) & "," & str_sakiPth & "," & ListBox2.Items(j) & "," & rnm_kekka(j) & vbNewLine)
         Next
@@ -534,7 +537,7 @@ Public Class Form1
         ''''フォルダパスとファイル名をカンマで分けて表示する''''
 
 
-        For j = 0 To i - 1
+        For j = 0 To ListBox2.Items.Count - 1
             ' The columns are old name and new name only.
             sw.Write(ListBox1.Items(j) & "," & ListBox2.Items(j) & vbNewLine)
         Next

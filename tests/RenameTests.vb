@@ -44,12 +44,21 @@ Public Class RenameTests
         Return list.Items.Cast(Of Object)().Select(Function(x) x.ToString()).ToArray()
     End Function
 
+    ' The source folder's name has a dot, and d has none.
     <Fact>
     Sub FileOpenListsThePickedNames()
+        Dim d = Path.Combine(src, "d")
+        File.WriteAllText(d, "D")
         Ui.Run(Sub()
-                   Dim f = Picked()
-                   Assert.Equal({"b.txt", "c.jpg"}, Items(f.ListBox1))
-                   Assert.True(f.Button2.Enabled)
+                   Dim f As New Form1()
+                   f.Show()
+                   Ui.Answer(Ui.Files(b, c, d))
+                   f.Button1.PerformClick()
+                   Assert.Equal({"b.txt", "c.jpg", "d"}, Items(f.ListBox1))
+                   f.RadioButton2.PerformClick()
+                   f.TextBox1.Text = "photo"
+                   f.Button2.PerformClick()
+                   Assert.Equal({"bphoto1.txt", "cphoto2.jpg", "dphoto3"}, Items(f.ListBox2))
                End Sub)
     End Sub
 
@@ -131,7 +140,16 @@ Public Class RenameTests
                    f.TextBox1.Text = "old"
                    Ui.Drop(f.TextBox1, New DataObject("new"))
                    Assert.Equal("new", f.TextBox1.Text)
+
+                   Ui.Answer(AddressOf Ui.Desktop)
+                   f.ToolStripMenuItem1.PerformClick()
+                   Ui.Answer(AddressOf Ui.Dismiss)
+                   f.Button1.PerformClick()
+                   f.Button2.PerformClick()
+                   Ui.Answer(AddressOf Ui.Desktop)
+                   f.Button4.PerformClick()
                End Sub)
+        Assert.Empty(File.ReadAllLines(Directory.GetFiles(desk).Single()))
     End Sub
 
     <Fact>
@@ -142,6 +160,7 @@ Public Class RenameTests
                    Dim e = Ui.Drop(f.ListBox1, New DataObject(DataFormats.FileDrop, {b, c}))
                    Assert.Equal(DragDropEffects.Copy, e.Effect)
                    Assert.Equal({"b.txt", "c.jpg"}, Items(f.ListBox1))
+                   Assert.Equal(DragDropEffects.None, Ui.Drop(f.ListBox1, New DataObject(DataFormats.FileDrop, {b})).Effect)
                    f.TextBox1.Text = "photo"
                    f.Button2.PerformClick()
                    Assert.Equal({"photo1.txt", "photo2.jpg"}, Items(f.ListBox2))
@@ -164,13 +183,19 @@ Public Class RenameTests
     End Sub
 
     <Fact>
-    Sub LogWithNothingPickedWritesNothing()
+    Sub LogBeforeThePreviewWritesNoRows()
         Ui.Run(Sub()
                    Dim f As New Form1()
                    f.Show()
                    f.ログ出力ToolStripMenuItem.PerformClick()
+                   Assert.Empty(Directory.GetFiles(desk))
+
+                   Ui.Answer(Ui.Files(b, c))
+                   f.Button1.PerformClick()
+                   Ui.Answer(AddressOf Ui.Desktop)
+                   f.ログ出力ToolStripMenuItem.PerformClick()
                End Sub)
-        Assert.Empty(Directory.GetFiles(desk))
+        Assert.Empty(File.ReadAllLines(Path.Combine(desk, "rename_list.csv")))
     End Sub
 
     <Fact>

@@ -66,10 +66,12 @@ Module Ui
         dialog.Close()
     End Sub
 
-    ' Raises the control's own drag events, as a drop of data on it does.
+    ' Raises the control's own drag events, as a drop of data on it does: the drop comes only if
+    ' the control takes it on entering.
     Function Drop(ByVal target As Control, ByVal data As DataObject) As DragEventArgs
         Dim e As New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy Or DragDropEffects.Move, DragDropEffects.None)
         For Each handler In {"OnDragEnter", "OnDragDrop"}
+            If handler = "OnDragDrop" AndAlso e.Effect = DragDropEffects.None Then Exit For
             GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
         Next
         Return e
