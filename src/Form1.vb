@@ -184,6 +184,9 @@ Public Class Form1
         Button2.Enabled = False
         Button4.Enabled = False
         rnameCntNo = 1
+        ' The log reads these by row, so a new batch starts with no target folder and no results.
+        str_sakiPth = ""
+        Array.Clear(rnm_kekka, 0, rnm_kekka.Length)
     End Sub
 
 
@@ -335,10 +338,10 @@ Public Class Form1
                 rnm_kekka(j) = "Rename:OK"
 
             Catch ex As Exception
-                MsgBox("ファイル名が重複しています。" & vbNewLine & cpymotoPth(j) & cpysaki & "\" & ListBox2.Items(j))
-                ' The source and target paths are joined with no separator. Button5 copies these
-                ' lines as they are.
-                ListBox3.Items.Add(cpymotoPth(j) & cpysaki & "\" & ListBox2.Items(j)) 'ファイル名重複ファイルパスリストへの書き込み
+                MsgBox("ファイル名が重複しています。" & vbNewLine & cpymotoPth(j) & "," & cpysaki & "\" & ListBox2.Items(j))
+                ' The source and target paths are joined with a comma, as in the CSV log. Button5
+                ' copies these lines as they are.
+                ListBox3.Items.Add(cpymotoPth(j) & "," & cpysaki & "\" & ListBox2.Items(j)) 'ファイル名重複ファイルパスリストへの書き込み
                 rnm_kekka(j) = "Rename:NG"
             End Try
 
@@ -450,38 +453,39 @@ Public Class Form1
 
         ' This always writes "rename_list.csv" (Shift_JIS) and overwrites any earlier file,
         ' whatever name was traced above.
-        Dim sw As New System.IO.StreamWriter(cpysaki & "\" & "rename_list.csv", False, System.Text.Encoding.GetEncoding("shift_jis"))
-        '書き込むファイルが既に存在している場合は、上書きする
+        Using sw As New System.IO.StreamWriter(cpysaki & "\" & "rename_list.csv", False, System.Text.Encoding.GetEncoding("shift_jis"))
+            '書き込むファイルが既に存在している場合は、上書きする
 
-        ''''フォルダパスとファイル名をカンマで分けて表示する''''
+            ''''フォルダパスとファイル名をカンマで分けて表示する''''
 
-        Dim strA3(100000) As String
+            Dim strA3(100000) As String
 
-        '汚い、パス名からfilename文字列抽出処理 //'拡張子抜き取り処理 // 汚い。
-        'File.Streamwriter関連では、全てのパス情報が必要
+            '汚い、パス名からfilename文字列抽出処理 //'拡張子抜き取り処理 // 汚い。
+            'File.Streamwriter関連では、全てのパス情報が必要
 
-        For j4 = 0 To i
+            For j4 = 0 To i
 
-            '拡張子含むファイル名判別処理
-            Dim i22 = InStrRev(cpymotoPth(j4), ".")
-            Dim i33 = Len(cpymotoPth(j4)) '検索ワードを抜いた残りの長さを算出
-            Dim strBB = Strings.Right(cpymotoPth(j4), i33 - i22 + 1) '残った文字列を取得
+                '拡張子含むファイル名判別処理
+                Dim i22 = InStrRev(cpymotoPth(j4), ".")
+                Dim i33 = Len(cpymotoPth(j4)) '検索ワードを抜いた残りの長さを算出
+                Dim strBB = Strings.Right(cpymotoPth(j4), i33 - i22 + 1) '残った文字列を取得
 
-            Dim i44 = InStrRev(cpymotoPth(j4), Path.DirectorySeparatorChar)
+                Dim i44 = InStrRev(cpymotoPth(j4), Path.DirectorySeparatorChar)
 
-            Dim strCC = Strings.Right(cpymotoPth(j4), i33 - i44) '最後から指定した文字数分の文字列を抽出
-            ' This keeps the folder with its trailing backslash, so "C:\a\b.txt" gives "C:\a\".
-            strA3(j4) = Strings.Left(cpymotoPth(j4), i44) '基準の文字までの文字列を抽出
-        Next
+                Dim strCC = Strings.Right(cpymotoPth(j4), i33 - i44) '最後から指定した文字数分の文字列を抽出
+                ' This keeps the folder with its trailing backslash, so "C:\a\b.txt" gives "C:\a\".
+                strA3(j4) = Strings.Left(cpymotoPth(j4), i44) '基準の文字までの文字列を抽出
+            Next
 
 
-        For j = 0 To ListBox2.Items.Count - 1
-            ' The columns are source folder, source name, target folder, new name, and OK/NG.
-            sw.Write(strA3(j) + "," & ListBox1.Items(j) & "," & str_sakiPth & "," & ListBox2.Items(j) & "," & rnm_kekka(j) & vbNewLine)
-        Next
+            For j = 0 To ListBox2.Items.Count - 1
+                ' The columns are source folder, source name, target folder, new name, and OK/NG.
+                sw.Write(strA3(j) + "," & ListBox1.Items(j) & "," & str_sakiPth & "," & ListBox2.Items(j) & "," & rnm_kekka(j) & vbNewLine)
+            Next
 
-        '閉じる
-        sw.Close()
+            '閉じる
+            sw.Close()
+        End Using
 
     End Sub
 
@@ -521,7 +525,7 @@ Public Class Form1
         Dim datetime2 As String
 
         '現在の日時をdatetime2に格納する
-        datetime2 = Format(Now, "yyyyMMdd_hhmmss")
+        datetime2 = Format(Now, "yyyyMMdd_HHmmss")
 
         RichTextBox1.SelectedText = datetime2 & vbNewLine
 
@@ -531,19 +535,20 @@ Public Class Form1
 
         ' The stamp has only digits and an underscore, so it is valid in a file name. Each export
         ' gets its own file.
-        Dim sw As New System.IO.StreamWriter(cpysaki & "\" & "rename_list_" & datetime2 & ".csv", False, System.Text.Encoding.GetEncoding("shift_jis"))
-        '書き込むファイルが既に存在している場合は、上書きする
+        Using sw As New System.IO.StreamWriter(cpysaki & "\" & "rename_list_" & datetime2 & ".csv", False, System.Text.Encoding.GetEncoding("shift_jis"))
+            '書き込むファイルが既に存在している場合は、上書きする
 
-        ''''フォルダパスとファイル名をカンマで分けて表示する''''
+            ''''フォルダパスとファイル名をカンマで分けて表示する''''
 
 
-        For j = 0 To ListBox2.Items.Count - 1
-            ' The columns are old name and new name only.
-            sw.Write(ListBox1.Items(j) & "," & ListBox2.Items(j) & vbNewLine)
-        Next
+            For j = 0 To ListBox2.Items.Count - 1
+                ' The columns are old name and new name only.
+                sw.Write(ListBox1.Items(j) & "," & ListBox2.Items(j) & vbNewLine)
+            Next
 
-        '閉じる
-        sw.Close()
+            '閉じる
+            sw.Close()
+        End Using
 
 
 
