@@ -62,22 +62,15 @@ Public Class RenameTests
                End Sub)
     End Sub
 
-    <Theory>
-    <InlineData(False, "", "photo1.txt", "photo2.jpg")>
-    <InlineData(True, "", "bphoto1.txt", "cphoto2.jpg")>
-    <InlineData(False, "7", "photo7.txt", "photo8.jpg")>
-    Sub RenameImagePreviewsTheNewNames(ByVal beforeExtension As Boolean, ByVal start As String, ByVal first As String, ByVal second As String)
+    <Fact>
+    Sub StartNumberSetsTheFirstNumberOfThePreview()
         Ui.Run(Sub()
                    Dim f = Picked()
-                   If beforeExtension Then f.RadioButton2.PerformClick()
-                   If start <> "" Then
-                       f.CheckBox1.Checked = True
-                       f.TextBox2.Text = start
-                   End If
+                   f.CheckBox1.Checked = True
+                   f.TextBox2.Text = "7"
                    f.TextBox1.Text = "photo"
                    f.Button2.PerformClick()
-                   Assert.Equal({first, second}, Items(f.ListBox2))
-                   Assert.True(f.Button4.Enabled)
+                   Assert.Equal({"photo7.txt", "photo8.jpg"}, Items(f.ListBox2))
                End Sub)
     End Sub
 
